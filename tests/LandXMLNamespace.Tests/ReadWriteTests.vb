@@ -1,5 +1,3 @@
-Imports System.Xml.Serialization
-
 Public Class ReadWriteTests
 
     Const Root As String = "<LandXML xmlns=""http://www.landxml.org/schema/LandXML-1.2"" " &
