@@ -48,6 +48,10 @@ Public Class NamespaceIgnore
         MyBase.New(reader)
     End Sub
 
+    Public Sub New(ByVal stream As Stream)
+        MyBase.New(stream)
+    End Sub
+
 
     ''' <summary>
     ''' Every element and attribute reports an empty namespace, so prefixed or namespaced nodes

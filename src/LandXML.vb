@@ -232,13 +232,13 @@ Public Class LandXML
 
     ''' <summary>
     ''' Deserialize returns Object, and it is converted to LandXML on return. The Using block
-    ''' disposes the reader after the result is produced. A missing file throws from the
-    ''' StreamReader constructor.
+    ''' disposes the file after the result is produced. A missing file throws from OpenRead. The
+    ''' file is handed over as bytes, so its byte order mark or XML declaration sets the encoding.
     ''' </summary>
     Shared Function Read(ByVal fn As String) As LandXML
-        Using sr As New System.IO.StreamReader(fn)
+        Using sr As System.IO.Stream = System.IO.File.OpenRead(fn)
             Dim xs As XmlSerializer = New XmlSerializer(GetType(LandXML))
-            ' The reader is wrapped in NamespaceIgnore before deserializing.
+            ' The stream is wrapped in NamespaceIgnore before deserializing.
             Return xs.Deserialize(New NamespaceIgnore(sr))
         End Using
     End Function

@@ -51,6 +51,14 @@ Public Class ReadWriteTests
     End Sub
 
     <Fact>
+    Public Sub Read_FileDeclaredISO88591_KeepsItsAccentsAndDegreeSign()
+        Dim path As String = System.IO.Path.GetTempFileName()
+        File.WriteAllText(path, "<?xml version=""1.0"" encoding=""ISO-8859-1""?>" &
+            "<LandXML><CgPoints name=""Grève 90°"" /></LandXML>", System.Text.Encoding.GetEncoding("ISO-8859-1"))
+        Assert.Equal("Grève 90°", LandXML.Read(path).CgPoints(0).name)
+    End Sub
+
+    <Fact>
     Public Sub Read_MissingFile_Throws()
         Assert.Throws(Of FileNotFoundException)(
             Sub() LandXML.Read(System.IO.Path.Combine(System.IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".xml")))
