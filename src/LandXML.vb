@@ -980,9 +980,9 @@ Public Class LandXMLPlanFeaturesPlanFeature
             Try
                 ' Text before the first tab becomes DS and text after it becomes CM. For example,
                 ' "Curb" & vbTab & "Edge" gives DS "Curb" and CM "Edge". "A" & vbTab & "B" & vbTab
-                ' & "C" gives DS "A" and CM "B", and "C" is dropped. Text with no tab gives DS
+                ' & "C" gives DS "A" and CM "B" & vbTab & "C". Text with no tab gives DS
                 ' equal to the whole text and CM "".
-                x = Split(Me.descField, vbTab)
+                x = Split(Me.descField, vbTab, 2)
                 _ds = x(0)
                 If x.Length > 1 Then
                     _cm = x(1)

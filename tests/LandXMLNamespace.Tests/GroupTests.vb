@@ -73,7 +73,7 @@ Public Class GroupTests
 
     <Theory>
     <InlineData("Curb", "Curb", "")>
-    <InlineData("A" & vbTab & "B" & vbTab & "C", "A", "B")>
+    <InlineData("A" & vbTab & "B" & vbTab & "C", "A", "B" & vbTab & "C")>
     Public Sub Desc_SplitsIntoDSAndCMAtTheFirstTab(ByVal desc As String, ByVal ds As String, ByVal cm As String)
         Dim feature As New LandXMLPlanFeaturesPlanFeature With {.desc = desc}
         Assert.Equal({ds, cm}, {feature.DS, feature.CM})
