@@ -971,7 +971,7 @@ Public Class LandXMLPlanFeaturesPlanFeature
             ' read from a file get DS and CM filled. Assigning descField directly would leave them
             ' stale.
             Me.descField = value
-            Dim x() As String
+            Dim parts() As String
 
             ' DS starts as the whole text and CM as empty. If the split below fails, DS still
             ' holds the full description and CM stays empty.
@@ -982,10 +982,10 @@ Public Class LandXMLPlanFeaturesPlanFeature
                 ' "Curb" & vbTab & "Edge" gives DS "Curb" and CM "Edge". "A" & vbTab & "B" & vbTab
                 ' & "C" gives DS "A" and CM "B" & vbTab & "C". Text with no tab gives DS
                 ' equal to the whole text and CM "".
-                x = Split(Me.descField, vbTab, 2)
-                _ds = x(0)
-                If x.Length > 1 Then
-                    _cm = x(1)
+                parts = Split(Me.descField, vbTab, 2)
+                _ds = parts(0)
+                If parts.Length > 1 Then
+                    _cm = parts(1)
                 End If
             Catch
             End Try
